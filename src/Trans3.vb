@@ -184,7 +184,7 @@ Public Class Trans3
             Else
                 ' Dropping "They" leaves " are ...", and the lowercase noun is capitalised further
                 ' down.
-                Answers = NMeanings(PickNum) & "s" & Answers.Remove(0, 4)
+                If PickNum = 2 Then Answers = "Men" & Answers.Remove(0, 4) Else Answers = NMeanings(PickNum) & "s" & Answers.Remove(0, 4)
             End If
         End If
 

@@ -206,8 +206,8 @@ Public Class Trans4
             Randomize()
             Phrase = Int(Rnd() * 2) + 1
             If Phrase = 1 Then
-                ' Noun 3 is "angel", which takes "An"; the same check appears for the object and
-                ' the genitive.
+                ' Noun 3 is "angel", which takes "An"; the same check appears for the object, the
+                ' dative and the genitive.
                 If Noun = 3 Then
                     Article = "An " & NMeanings(Noun)
                 Else
@@ -265,7 +265,11 @@ Public Class Trans4
                     Case 1
                         Noun = Int(Rnd() * 8) + 1
                         Questions += " " & Nouns(Noun) & "w"
-                        Answers += " to a " & NMeanings(Noun)
+                        If Noun = 3 Then
+                            Answers += " to an " & NMeanings(Noun)
+                        Else
+                            Answers += " to a " & NMeanings(Noun)
+                        End If
                     Case 2
                         Noun = Int(Rnd() * 8) + 1
                         Questions += " " & Nouns(Noun) & "oiV"

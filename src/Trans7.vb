@@ -262,6 +262,8 @@ Public Class Trans7
                 Else : Answers = "The " + NMeanings(Index) + "s" + Answers.Remove(0, 4)
                 End If
                 Questions = "oi " + Questions
+            ElseIf Index = 2 Then
+                Answers = "Men" + Answers.Remove(0, 4)
             Else : Answers = NMeanings(Index) + "s" + Answers.Remove(0, 4)
             End If
         End If

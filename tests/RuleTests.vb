@@ -57,6 +57,23 @@ Public Class RuleTests
         End Try
     End Sub
 
+    <Theory>
+    <InlineData("Trans3")>
+    <InlineData("Trans4")>
+    <InlineData("Trans7")>
+    Public Sub TranslationEnglishSaysMenAndAnAngel(ByVal name As String)
+        Dim form = Start(name)
+        Try
+            Dim make = form.GetType().GetMethod("MakeSentence", BindingFlags.Instance Or BindingFlags.NonPublic)
+            For i = 1 To 50000
+                make.Invoke(form, Nothing)
+                Assert.DoesNotMatch("\b(mans|a angel)\b", Expected(form).ToLower())
+            Next
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SeventeenRightVersesStartTheRoundAgainAndEighteenFinishIt()
         Dim form = Start("Gen")
