@@ -85,7 +85,7 @@ Partial Class Trans7
         Me.Controls.Add(Me.Label1)
         Me.Name = "Trans7"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Translation 5"
+        Me.Text = "Translation 7"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -39,7 +39,7 @@ Public Class Vocab8
             Answers(i * 8 + 3) = "the scripture"
             Answers(i * 8 + 4) = "the church"
             Answers(i * 8 + 5) = "the heart"
-            Answers(i * 8 + 6) = "the apostle"
+            Answers(i * 8 + 6) = "the disciple"
             Answers(i * 8 + 7) = "the prophet"
             Answers(i * 8 + 8) = "the life"
         Next i

@@ -28,6 +28,19 @@ Public Class DrillTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Vocab8TakesTheDiscipleForMaqhthV()
+        Dim form = Start("Vocab8")
+        Try
+            Do Until Greek(form) = "o maqhthV"
+                Assert.Empty(Answer(form, Known.Words("Vocab8")(Greek(form))))
+            Loop
+            Assert.Empty(Answer(form, "the disciple"))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("Trans2")>
     <InlineData("Trans3")>

@@ -17,7 +17,7 @@ Module Known
         {"Vocab5", Table("agw=I am leading|ballw=I am throwing|baptizw=I am baptising|egeirw=I am raising|krinw=I am judging|menw=I am remaining|pempw=I am sending|ferw=I am bearing")},
         {"Vocab6", Table("Abraam=Abraham|Dauid=David|Iakwb=Jacob|IhsouV=Jesus|IwannhV=John|MwshV=Moses|PauloV=Paul|PetroV=Peter")},
         {"Vocab7", Table("analambanw=I am taking up|akouw=I am hearing|qelw=I am willing|eidon=I saw|eipon=I said|khrussw=I am preaching|pisteuw=I am believing|swzw=I am saving")},
-        {"Vocab8", Table("h agaph=the love|h aleqeia=the truth|h grafh=the scripture|h ekklesia=the church|h kardia=the heart|o maqhthV=the apostle|o profytyV=the prophet|h zwh=the life")},
+        {"Vocab8", Table("h agaph=the love|h aleqeia=the truth|h grafh=the scripture|h ekklesia=the church|h kardia=the heart|o maqhthV=the disciple|o profytyV=the prophet|h zwh=the life")},
         {"Vocab9", Table("agaqoV=good|dikaioV=righteous|escatoV=last|kakoV=bad|mikroV=small|nekroV=dead|pistoV=faithful|prwtoV=first")},
         {"Vocab10", Table("ana=up|apo=from|dia=through|eiV=into|ek=out of|en=in|epi=on|kata=down|para=alongside|proV=toward|uper=above|upo=under")}}
 
