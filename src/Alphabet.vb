@@ -21,7 +21,7 @@ Public Class Alphabet
         GreekMainForm.Show() 'shows main form
     End Sub
 
-    Private Sub Aphabet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Alphabet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Four passes of 25 fill indices 1..100 exactly. This ties the pass count to Num = 100.
         For i As Integer = 0 To 3
             Words(i * 25 + 1) = "a"
@@ -82,7 +82,7 @@ Public Class Alphabet
         If Not Answer Then StartUp() 'starts quiz when user clicks textbox
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' KeyValue 13 is Enter. Before StartUp, Enter does nothing.
         If Answer And e.KeyValue = 13 Then CheckIt() 'only if answer and enter pressed
     End Sub

@@ -72,7 +72,7 @@ Public Class Nom
         If Answer = False Then Call StartUp()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         If Answer = True And e.KeyValue = Keys.Enter Then Call CheckIt()
     End Sub
     ''' <summary>

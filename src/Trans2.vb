@@ -51,7 +51,7 @@ Public Class Trans2
         If Answer = False Then Call StartUp()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         If Answer = True And e.KeyValue = Keys.Enter Then Call CheckIt()
     End Sub
     Private Sub CheckIt()

@@ -39,7 +39,7 @@ Public Class Trans3
         End If
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' 13 is the Enter key.
         If Answer = True And e.KeyValue = 13 Then
             CheckIt()

@@ -98,7 +98,7 @@ Public Class Trans5
         End If
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' KeyValue 13 is Enter. Answer is True only after StartUp has run.
         If Answer = True And e.KeyValue = 13 Then
             CheckIt()

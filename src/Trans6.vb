@@ -105,7 +105,7 @@ Public Class Trans6
         End If
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' KeyValue 13 is Enter. Only Enter checks the answer, so a half-typed answer is never
         ' graded.
         If Answer = True And e.KeyValue = 13 Then

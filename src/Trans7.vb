@@ -94,7 +94,7 @@ Public Class Trans7
         If Answer = False Then StartUp()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
 
         ' Handle Enter key press.
         If Answer = True And e.KeyValue = Keys.Enter Then CheckIt()

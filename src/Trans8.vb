@@ -8,14 +8,14 @@ Public Class Trans8
     ''' Clicking anywhere starts the drill, but only before it has begun; once Answer is True,
     ''' clicks are ignored.
     ''' </summary>
-    Private Sub Trans7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
+    Private Sub Trans8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
         If Not Answer Then StartUp()
     End Sub
 
     ''' <summary>
     ''' Closing this form brings the main form back.
     ''' </summary>
-    Private Sub Trans7_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Trans8_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         GreekMainForm.Show()
     End Sub
 
@@ -23,7 +23,7 @@ Public Class Trans8
     ''' All tables are filled from index 1, and index 0 is never used. Each Greek array must stay in
     ''' the same order as its meanings array, because one Place index reads both.
     ''' </summary>
-    Private Sub Trans7_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Trans8_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Names(1) = "Abraam"
         Names(2) = "Dauid"
         Names(3) = "Iakwb"
@@ -122,7 +122,7 @@ Public Class Trans8
         If Not Answer Then StartUp()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         If Answer And e.KeyValue = Keys.Enter Then CheckIt()
     End Sub
 

@@ -58,7 +58,7 @@ Public Class Vocab10
         If Answer = False Then StartUp()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' Before StartUp the box is disabled and Answer is False, so Enter (key code 13) can't
         ' trigger a check.
         If Answer = True And e.KeyValue = 13 Then CheckIt()

@@ -50,7 +50,7 @@ Public Class Vocab2
         If Answer = False Then StartUp()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' Enter (key code 13) only counts after StartUp has set Answer and enabled the box.
         If Answer = True And e.KeyValue = 13 Then CheckIt()
     End Sub

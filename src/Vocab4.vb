@@ -57,7 +57,7 @@ Public Class Vocab4
         StartUp()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' KeyValue 13 is Enter.
         If Answer And e.KeyValue = 13 Then CheckIt()
     End Sub

@@ -47,7 +47,7 @@ Public Class Vocab5
         If Answer = False Then Call StartUp()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' KeyValue 13 is Enter; it is ignored until StartUp sets Answer.
         If Answer = True And e.KeyValue = 13 Then Call CheckIt()
     End Sub

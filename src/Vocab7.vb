@@ -51,7 +51,7 @@ Public Class Vocab7
         End If
 
     End Sub
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' Answer stays False until StartUp runs, so Enter is ignored before the drill begins.
         If Answer And e.KeyValue = Keys.Enter Then
             CheckIt()

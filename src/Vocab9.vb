@@ -51,7 +51,7 @@ Public Class Vocab9
             StartUp()
         End If
     End Sub
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
+    Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
         ' 13 is Enter. Ignored until StartUp sets Answer.
         If Answer = True And e.KeyValue = 13 Then
             CheckIt()
