@@ -83,8 +83,8 @@ Public Class Alphabet
     End Sub
 
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' KeyValue 13 is Enter. Before StartUp, Enter does nothing.
-        If Answer And e.KeyValue = 13 Then CheckIt() 'only if answer and enter pressed
+        ' Before StartUp, Enter does nothing.
+        If Answer And e.KeyValue = Keys.Enter Then CheckIt() 'only if answer and enter pressed
     End Sub
 
     Private Sub CheckIt()

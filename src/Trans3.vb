@@ -40,8 +40,7 @@ Public Class Trans3
     End Sub
 
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' 13 is the Enter key.
-        If Answer = True And e.KeyValue = 13 Then
+        If Answer = True And e.KeyValue = Keys.Enter Then
             CheckIt()
         End If
     End Sub

@@ -99,8 +99,8 @@ Public Class Trans5
     End Sub
 
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' KeyValue 13 is Enter. Answer is True only after StartUp has run.
-        If Answer = True And e.KeyValue = 13 Then
+        ' Answer is True only after StartUp has run.
+        If Answer = True And e.KeyValue = Keys.Enter Then
             CheckIt()
         End If
     End Sub

@@ -106,9 +106,8 @@ Public Class Trans6
     End Sub
 
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' KeyValue 13 is Enter. Only Enter checks the answer, so a half-typed answer is never
-        ' graded.
-        If Answer = True And e.KeyValue = 13 Then
+        ' Only Enter checks the answer, so a half-typed answer is never graded.
+        If Answer = True And e.KeyValue = Keys.Enter Then
             CheckIt()
         End If
     End Sub

@@ -59,9 +59,9 @@ Public Class Vocab10
     End Sub
 
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' Before StartUp the box is disabled and Answer is False, so Enter (key code 13) can't
-        ' trigger a check.
-        If Answer = True And e.KeyValue = 13 Then CheckIt()
+        ' Before StartUp the box is disabled and Answer is False, so Enter can't trigger a
+        ' check.
+        If Answer = True And e.KeyValue = Keys.Enter Then CheckIt()
     End Sub
 
     Private Sub CheckIt()

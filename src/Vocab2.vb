@@ -51,8 +51,8 @@ Public Class Vocab2
     End Sub
 
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' Enter (key code 13) only counts after StartUp has set Answer and enabled the box.
-        If Answer = True And e.KeyValue = 13 Then CheckIt()
+        ' Enter only counts after StartUp has set Answer and enabled the box.
+        If Answer = True And e.KeyValue = Keys.Enter Then CheckIt()
     End Sub
 
     Private Sub CheckIt()

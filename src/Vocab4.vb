@@ -58,8 +58,7 @@ Public Class Vocab4
     End Sub
 
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' KeyValue 13 is Enter.
-        If Answer And e.KeyValue = 13 Then CheckIt()
+        If Answer And e.KeyValue = Keys.Enter Then CheckIt()
     End Sub
 
     Private Sub CheckIt()

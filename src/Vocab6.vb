@@ -47,8 +47,8 @@ Public Class Vocab6
     End Sub
 
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' KeyValue 13 is Enter; it is ignored until StartUp sets Answer.
-        If Answer = True And e.KeyValue = 13 Then Call CheckIt()
+        ' Enter is ignored until StartUp sets Answer.
+        If Answer = True And e.KeyValue = Keys.Enter Then Call CheckIt()
     End Sub
     Private Sub CheckIt()
         ' Case and outer spaces are ignored, but the spelling must match exactly.

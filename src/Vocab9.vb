@@ -52,8 +52,8 @@ Public Class Vocab9
         End If
     End Sub
     Private Sub txtEnglish_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEnglish.KeyDown
-        ' 13 is Enter. Ignored until StartUp sets Answer.
-        If Answer = True And e.KeyValue = 13 Then
+        ' Enter is ignored until StartUp sets Answer.
+        If Answer = True And e.KeyValue = Keys.Enter Then
             CheckIt()
         End If
     End Sub
