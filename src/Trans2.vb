@@ -63,7 +63,7 @@ Public Class Trans2
             Num = Num - 1
             ProgressBar1.Value = ProgressBar1.Value + 10
             ' 400 is the bar maximum, reached after 40 right answers at 10 each.
-            If ProgressBar1.Value = 400 Then
+            If ProgressBar1.Value = ProgressBar1.Maximum Then
                 MsgBox("Great work!")
                 GreekMainForm.Show()
                 Me.Close()

@@ -52,7 +52,7 @@ Public Class Trans3
             Me.ProgressBar1.Value = Me.ProgressBar1.Value + 10
             ' The bar only moves in steps of 10 up to its maximum of 400, so it lands on 400
             ' exactly after 40 right answers; a wrong answer never lowers it.
-            If Me.ProgressBar1.Value = 400 Then
+            If Me.ProgressBar1.Value = Me.ProgressBar1.Maximum Then
                 MsgBox("Great work!")
                 GreekMainForm.Show()
                 Me.Close()

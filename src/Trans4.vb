@@ -89,7 +89,7 @@ Public Class Trans4
             ' Each correct answer adds 10 toward the Maximum of 400, so 40 correct answers finish
             ' the drill; wrong answers add nothing.
             ProgressBar1.Value = ProgressBar1.Value + 10
-            If ProgressBar1.Value = 400 Then
+            If ProgressBar1.Value = ProgressBar1.Maximum Then
                 MsgBox("Great work!")
                 GreekMainForm.Show()
                 Me.Close()

@@ -112,10 +112,10 @@ Public Class Trans5
         If Trim(UCase(txtEnglish.Text)) = UCase(Answers) Then
             Num -= 1
             ProgressBar1.Value = ProgressBar1.Value + 10 'add maximum score / # of questions
-            ' Equality only works because ten steps of 10 land exactly on Maximum 400, giving 40
+            ' Equality only works because forty steps of 10 land exactly on Maximum 400, giving 40
             ' correct answers. If the step or Maximum changes so they no longer divide evenly,
             ' Value would pass Maximum and the ProgressBar would throw.
-            If ProgressBar1.Value = 400 Then
+            If ProgressBar1.Value = ProgressBar1.Maximum Then
                 MsgBox("Great work!")
                 GreekMainForm.Show()
                 ' FormClosing also shows GreekMainForm, so the main form is shown from both

@@ -120,7 +120,7 @@ Public Class Trans6
             ' 10 per right answer against a Maximum of 400 means 40 right answers. The step must
             ' divide 400 exactly, since a Value above Maximum throws.
             ProgressBar1.Value = ProgressBar1.Value + 10
-            If ProgressBar1.Value = 400 Then
+            If ProgressBar1.Value = ProgressBar1.Maximum Then
                 MsgBox("Great work!")
                 GreekMainForm.Show()
                 Me.Close()

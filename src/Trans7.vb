@@ -107,7 +107,7 @@ Public Class Trans7
             Num -= 1
             ProgressBar1.Value += 10
             ' Wrong answers leave the bar unchanged, so only the 40th correct answer reaches 400.
-            If ProgressBar1.Value = 400 Then
+            If ProgressBar1.Value = ProgressBar1.Maximum Then
                 MsgBox("Great work!")
                 My.Forms.GreekMainForm.Show()
                 Me.Close()

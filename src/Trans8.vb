@@ -134,7 +134,7 @@ Public Class Trans8
             Num = Num - 1
             ProgressBar1.Value += 10
             ' The bar is at 400 after exactly 40 correct answers of 10 each.
-            If ProgressBar1.Value = 400 Then
+            If ProgressBar1.Value = ProgressBar1.Maximum Then
                 MsgBox("Great work!")
                 GreekMainForm.Show()
                 Me.Close()

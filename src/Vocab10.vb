@@ -12,8 +12,8 @@ Public Class Vocab10
     ''' <summary>
     ''' Words and Answers stay paired by index, so every swap must move both arrays the same way.
     ''' </summary>
-    Private Words(60) As String
-    Private Answers(60) As String
+    Private Words(Num) As String
+    Private Answers(Num) As String
     Private Sub Vocab10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
         If Answer = False Then StartUp()
     End Sub

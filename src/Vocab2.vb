@@ -9,8 +9,8 @@ Public Class Vocab2
     ''' </summary>
     Private Num As Integer = 45
     Private Answer As Boolean
-    Private Words(45) As String
-    Private Answers(45) As String
+    Private Words(Num) As String
+    Private Answers(Num) As String
     Private Sub Vocab2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
         If Answer = False Then StartUp()
     End Sub

@@ -13,8 +13,8 @@ Public Class Vocab4
     ''' Slot 0 is only swap space. Slots 1 to 40 hold five copies of the eight words, so 40 correct
     ''' answers fill the bar.
     ''' </summary>
-    Dim Words(40) As String
-    Dim Answers(40) As String
+    Dim Words(Num) As String
+    Dim Answers(Num) As String
 
     Private Sub Vocab4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Click
         If Answer Then Exit Sub

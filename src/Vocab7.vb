@@ -8,8 +8,8 @@ Public Class Vocab7
     ''' <summary>
     ''' Slot 0 is a swap buffer, so the words fill slots 1 to 40.
     ''' </summary>
-    Dim Words(40) As String
-    Dim Answers(40) As String
+    Dim Words(Num) As String
+    Dim Answers(Num) As String
     Private Sub Vocab7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Click
         If Answer = False Then
             StartUp()
