@@ -104,9 +104,9 @@ Public Class Trans3
     Private Sub MakeSentence()
         'Create pronoun
         Dim Counter As Integer
-        Dim Problems As Boolean
-        Dim PlurSub As Boolean
-        Dim SingSub As Boolean
+        Dim Singular As Boolean
+        Dim Plural As Boolean
+        Dim Second As Boolean
         Randomize()
         ' Rnd is below 1, so this gives 1 to 8, the filled Verbs slots; index 0 is never used.
         Dim PickNum As Integer = Int(Rnd() * 8) + 1
@@ -118,11 +118,11 @@ Public Class Trans3
         ' Cases 1 and 4 set no flag, so first person sentences get no nouns at all.
         Select Case PickNum
             Case 1 : Questions += "w" : Answers = "I am " & Answers
-            Case 2 : Questions += "eiV" : Answers = "You are " & Answers : SingSub = True : Problems = True
-            Case 3 : Questions += "ei" : Answers = "He is " & Answers : Problems = True
+            Case 2 : Questions += "eiV" : Answers = "You are " & Answers : Second = True : Singular = True
+            Case 3 : Questions += "ei" : Answers = "He is " & Answers : Singular = True
             Case 4 : Questions += "omen" : Answers = "We are " & Answers
-            Case 5 : Questions += "ete" : Answers = "Ye are " & Answers : SingSub = True : PlurSub = True
-            Case 6 : Questions += "ousi" : Answers = "They are " & Answers : PlurSub = True
+            Case 5 : Questions += "ete" : Answers = "Ye are " & Answers : Second = True : Plural = True
+            Case 6 : Questions += "ousi" : Answers = "They are " & Answers : Plural = True
         End Select
 
         'Noun as Subject? 
@@ -131,7 +131,7 @@ Public Class Trans3
         ' Counter is always 1 here, so whether a noun is added depends only on the person flags.
         Counter = 1
 
-        If Counter = 1 And SingSub = True And Problems = True Then
+        If Counter = 1 And Second = True And Singular = True Then
             Randomize()
             PickNum = Int(Rnd() * 9) + 1
             Questions = Nouns(PickNum) & "e, " & Questions
@@ -140,7 +140,7 @@ Public Class Trans3
             Answers = NMeanings(PickNum) & ", y" & Answers.Remove(0, 1)
         End If
 
-        If Counter = 1 And SingSub = True And PlurSub = True Then
+        If Counter = 1 And Second = True And Plural = True Then
             Randomize()
             PickNum = Int(Rnd() * 9) + 1
             Questions = Nouns(PickNum) & "oi, " & Questions
@@ -152,26 +152,26 @@ Public Class Trans3
             End If
         End If
 
-        If Counter = 1 And SingSub = False And Problems = True Then
+        If Counter = 1 And Second = False And Singular = True Then
             Randomize()
             PickNum = Int(Rnd() * 9) + 1
             Questions = Nouns(PickNum) & "oV " & Questions
             Randomize()
             Dim Article As Integer = Int(Rnd() * 2) + 1
-            Dim Temp As String
+            Dim Subject As String
             If Article = 1 Then
                 ' Index 3 is "apostle", which takes "an".
-                If PickNum = 3 Then Temp = "An " & NMeanings(PickNum) Else Temp = "A " & NMeanings(PickNum)
+                If PickNum = 3 Then Subject = "An " & NMeanings(PickNum) Else Subject = "A " & NMeanings(PickNum)
             Else
-                Temp = "The " & NMeanings(PickNum) : Questions = "o " & Questions
+                Subject = "The " & NMeanings(PickNum) : Questions = "o " & Questions
             End If
             ' Dropping "He" leaves " is seeing", so the result reads, for example, "A brother is
             ' seeing".
-            Answers = Temp & Answers.Remove(0, 2)
+            Answers = Subject & Answers.Remove(0, 2)
 
         End If
 
-        If Counter = 1 And SingSub = False And PlurSub = True Then
+        If Counter = 1 And Second = False And Plural = True Then
             Randomize()
             PickNum = Int(Rnd() * 9) + 1
             Questions = Nouns(PickNum) & "oi " & Questions
@@ -195,7 +195,7 @@ Public Class Trans3
 
 
         ' Singular subjects get a singular object; the plural flag adds a plural one instead.
-        If Counter = 1 And Problems = True Then
+        If Counter = 1 And Singular = True Then
             Randomize()
             PickNum = Int(Rnd() * 9) + 1
             Questions = Questions & " " & Nouns(PickNum) & "on"
@@ -203,7 +203,7 @@ Public Class Trans3
         End If
 
 
-        If Counter = 1 And PlurSub = True Then
+        If Counter = 1 And Plural = True Then
             Randomize()
             PickNum = Int(Rnd() * 9) + 1
             Questions = Questions & " " & Nouns(PickNum) & "ous"

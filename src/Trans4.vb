@@ -141,8 +141,8 @@ Public Class Trans4
 
     Private Sub MakeSentence()
         Dim Verb, Noun, Ending, Phrase As Integer
-        Dim Not3s, Not3p, UseSubject As Boolean
-        Dim Article As String
+        Dim Singular, Plural, Second As Boolean
+        Dim Subject As String
 
         Randomize()
         Verb = Int(Rnd() * 8) + 1
@@ -160,46 +160,45 @@ Public Class Trans4
             Case 2
                 Questions += "eiV"
                 Answers = "You are " & Answers
-                UseSubject = True
-                ' Not3s marks second and third person singular, Not3p marks second and third
-                ' person plural, and UseSubject marks second person; first person never gets a
-                ' subject noun.
-                Not3s = True
+                Second = True
+                ' First person sets none of Singular, Plural and Second, so it never gets a subject
+                ' noun.
+                Singular = True
             Case 3
                 Questions += "ei"
                 Answers = "He is " & Answers
-                Not3s = True
+                Singular = True
             Case 4
                 Questions += "omen"
                 Answers = "We are " & Answers
             Case 5
                 Questions += "ete"
                 Answers = "Ye are " & Answers
-                UseSubject = True
-                Not3p = True
+                Second = True
+                Plural = True
             Case 6
                 Questions += "ousi"
                 Answers = "They are " & Answers
-                Not3p = True
+                Plural = True
         End Select
 
         Randomize()
         Ending = Int(Rnd() * 2) + 1
 
-        If Ending = 1 And UseSubject = True And Not3s = True Then
+        If Ending = 1 And Second = True And Singular = True Then
             Randomize()
             Noun = Int(Rnd() * 8) + 1
             Questions = Nouns(Noun) & "e, " & Questions
             ' Drops the capital Y, so "You are seeing" becomes "god, you are seeing".
             Answers = NMeanings(Noun) & ", y" & Answers.Remove(0, 1)
         End If
-        If Ending = 1 And UseSubject = True And Not3p = True Then
+        If Ending = 1 And Second = True And Plural = True Then
             Randomize()
             Noun = Int(Rnd() * 8) + 1
             Questions = Nouns(Noun) & "oi, " & Questions
             Answers = NMeanings(Noun) & "s, y" & Answers.Remove(0, 1)
         End If
-        If Ending = 1 And UseSubject = False And Not3s = True Then
+        If Ending = 1 And Second = False And Singular = True Then
             Randomize()
             Noun = Int(Rnd() * 8) + 1
             Questions = Nouns(Noun) & "oV " & Questions
@@ -209,19 +208,19 @@ Public Class Trans4
                 ' Noun 3 is "angel", which takes "An"; the same check appears for the object, the
                 ' dative and the genitive.
                 If Noun = 3 Then
-                    Article = "An " & NMeanings(Noun)
+                    Subject = "An " & NMeanings(Noun)
                 Else
-                    Article = "A " & NMeanings(Noun)
+                    Subject = "A " & NMeanings(Noun)
                 End If
             Else
-                Article = "The " & NMeanings(Noun)
+                Subject = "The " & NMeanings(Noun)
                 ' The Greek article is added only when the English answer uses "The".
                 Questions = "o " & Questions
             End If
             ' Drops "He", so "He is seeing" becomes "A god is seeing".
-            Answers = Article & Answers.Remove(0, 2)
+            Answers = Subject & Answers.Remove(0, 2)
         End If
-        If Ending = 1 And UseSubject = False And Not3p = True Then
+        If Ending = 1 And Second = False And Plural = True Then
             Randomize()
             Noun = Int(Rnd() * 8) + 1
             Questions = Nouns(Noun) & "oi " & Questions

@@ -189,7 +189,7 @@ Public Class Trans5
 
         Dim num1 As Integer
         Dim num2 As Integer
-        Dim ThirdP As Boolean
+        Dim Second As Boolean
         Dim Singular As Boolean
         Dim Plural As Boolean
         ' This local hides the class field Part1, and only the singular subject branch sets it.
@@ -208,7 +208,7 @@ Public Class Trans5
             Case 2
                 Questions = Questions & "eiV"
                 Answers = "You are " & Answers
-                ThirdP = True
+                Second = True
                 Singular = True
             Case 3
                 Questions = Questions & "ei"
@@ -220,7 +220,7 @@ Public Class Trans5
             Case 5
                 Questions = Questions & "ete"
                 Answers = "Ye are " & Answers
-                ThirdP = True
+                Second = True
                 Plural = True
             Case 6
                 Questions = Questions & "ousi"
@@ -234,7 +234,7 @@ Public Class Trans5
         ' subject noun.
         num1 = Int(Rnd() * 2) + 1   ' coin flip
 
-        If num1 = 1 And ThirdP = True And Singular = True Then
+        If num1 = 1 And Second = True And Singular = True Then
             ' noun (sing.)
             Randomize()
             VerbNum = Int(Rnd() * 17) + 1      'number of nouns
@@ -243,7 +243,7 @@ Public Class Trans5
             ' are seeing" becomes "god, you are seeing".
             Answers = NMeanings(VerbNum) & ", y" & Answers.Remove(0, 1)
         End If
-        If num1 = 1 And ThirdP = True And Plural = True Then
+        If num1 = 1 And Second = True And Plural = True Then
             ' noun (plural)
             Randomize()
             VerbNum = Int(Rnd() * 17) + 1   '17 nouns
@@ -257,7 +257,7 @@ Public Class Trans5
             End If
 
         End If
-        If num1 = 1 And ThirdP = False And Singular = True Then
+        If num1 = 1 And Second = False And Singular = True Then
             ' noun (sing.)
             Randomize()
             VerbNum = Int(Rnd() * 17) + 1   'number of nouns
@@ -278,7 +278,7 @@ Public Class Trans5
             ' "The god is seeing".
             Answers = Part1 & Answers.Remove(0, 2)
         End If
-        If num1 = 1 And ThirdP = False And Plural = True Then
+        If num1 = 1 And Second = False And Plural = True Then
             ' noun (plural)
             Randomize()
             VerbNum = Int(Rnd() * 17) + 1     '17 nouns

@@ -180,9 +180,9 @@ Public Class Trans6
         Dim Selection3 As Integer
 
 
-        Dim PluralWord As Boolean
+        Dim Plural As Boolean
 
-        Dim Subject2 As Boolean
+        Dim Singular As Boolean
         Dim Second As Boolean
 
         'First get the verb
@@ -206,11 +206,11 @@ Public Class Trans6
                 Questions = Questions + "eiV"
                 Answers = "You are " + Answers
                 Second = True
-                Subject2 = True
+                Singular = True
             Case 3
                 Questions = Questions + "ei"
                 Answers = "He is " + Answers
-                Subject2 = True
+                Singular = True
             Case 4
                 Questions = Questions + "omen"
                 Answers = "We are " + Answers
@@ -218,11 +218,11 @@ Public Class Trans6
                 Questions = Questions + "ete"
                 Answers = "Ye are " + Answers
                 Second = True
-                PluralWord = True
+                Plural = True
             Case 6
                 Questions = Questions + "ousi"
                 Answers = "They are " + Answers
-                PluralWord = True
+                Plural = True
                 Nu = True
         End Select
 
@@ -230,7 +230,7 @@ Public Class Trans6
         ' Coin flip for adding a subject noun. The matching block is picked by the person flags.
         Selection1 = Int(Rnd() * 2) + 1
 
-        If Selection1 = 1 And Second = True And Subject2 = True Then
+        If Selection1 = 1 And Second = True And Singular = True Then
             'Begin choosing a noun and a modifier (the, an, a)
             Randomize()
             Selection2 = Int(Rnd() * 17) + 1
@@ -240,7 +240,7 @@ Public Class Trans6
             Answers = NMeanings(Selection2) + ", y" + Answers.Remove(0, 1)
         End If
 
-        If Selection1 = 1 And Second = True And PluralWord = True Then
+        If Selection1 = 1 And Second = True And Plural = True Then
             Randomize()
             Selection2 = Int(Rnd() * 17) + 1
             Questions = Nouns(Selection2) + "oi, " + Questions
@@ -253,8 +253,8 @@ Public Class Trans6
             End If
         End If
 
-        If Selection1 = 1 And Second = False And Subject2 = True Then
-            Dim Ending1 As String
+        If Selection1 = 1 And Second = False And Singular = True Then
+            Dim Subject As String
 
             Randomize()
             Selection2 = Int(Rnd() * 17) + 1
@@ -264,18 +264,18 @@ Public Class Trans6
             If Selection3 = 1 Then
                 ' Indices 3 and 11 (angel, apostle) start with a vowel and take "an".
                 If Selection2 = 3 Or Selection2 = 11 Then
-                    Ending1 = "An " + NMeanings(Selection2)
+                    Subject = "An " + NMeanings(Selection2)
                 Else
-                    Ending1 = "A " + NMeanings(Selection2)
+                    Subject = "A " + NMeanings(Selection2)
                 End If
             Else
-                Ending1 = "The " + NMeanings(Selection2)
+                Subject = "The " + NMeanings(Selection2)
                 Questions = "o " + Questions
             End If
             ' Remove(0, 2) drops "He", so "He is seeing" becomes "A god is seeing".
-            Answers = Ending1 + Answers.Remove(0, 2)
+            Answers = Subject + Answers.Remove(0, 2)
         End If
-        If Selection1 = 1 And Second = False And PluralWord = True Then
+        If Selection1 = 1 And Second = False And Plural = True Then
 
             Randomize()
             Selection2 = Int(Rnd() * 17) + 1

@@ -158,10 +158,10 @@ Public Class Trans7
         Dim Index As Integer
         Dim Index2 As Integer
         Dim Num2 As Integer
-        Dim Ending As String
-        Dim Gender As Boolean
+        Dim Subject As String
+        Dim Singular As Boolean
         Dim Plural As Boolean
-        Dim Individual As Boolean
+        Dim Second As Boolean
 
         ' Run the randomize statement.
         Randomize()
@@ -184,19 +184,19 @@ Public Class Trans7
             Case 2
                 Questions = Questions + "eiV"
                 Answers = "You are " + Answers
-                Individual = True
-                Gender = True
+                Second = True
+                Singular = True
             Case 3
                 Questions = Questions + "ei"
                 Answers = "He is " + Answers
-                Gender = True
+                Singular = True
             Case 4
                 Questions = Questions + "omen"
                 Answers = "We are " + Answers
             Case 5
                 Questions = Questions + "ete"
                 Answers = "Ye are " + Answers
-                Individual = True
+                Second = True
                 Plural = True
             Case 6
                 Questions = Questions + "ousi"
@@ -208,7 +208,7 @@ Public Class Trans7
         ' A subject noun is added half the time, and only for second or third person.
         Num2 = Int((Rnd() * 2)) + 1
 
-        If Num2 = 1 And Individual = True And Gender = True Then
+        If Num2 = 1 And Second = True And Singular = True Then
             Randomize()
             Index = Int((Rnd() * 9)) + 1
             Questions = Nouns(Index) + "e, " + Questions
@@ -216,7 +216,7 @@ Public Class Trans7
             ' "brother, you are leading".
             Answers = NMeanings(Index) + ", y" + Answers.Remove(0, 1)
         End If
-        If Num2 = 1 And Individual = True And Plural = True Then
+        If Num2 = 1 And Second = True And Plural = True Then
             Randomize()
             Index = Int((Rnd() * 9)) + 1
             Questions = Nouns(Index) + "oi, " + Questions
@@ -225,7 +225,7 @@ Public Class Trans7
             Else : Answers = NMeanings(Index) + "s, y" + Answers.Remove(0, 1)
             End If
         End If
-        If Num2 = 1 And Individual = False And Gender = True Then
+        If Num2 = 1 And Second = False And Singular = True Then
             Randomize()
             Index = Int((Rnd() * 9)) + 1
             Questions = Nouns(Index) + "oV " + Questions
@@ -235,19 +235,19 @@ Public Class Trans7
             If Index2 = 1 Then
                 ' Noun 3 is "apostle", which needs "An" rather than "A".
                 If Index = 3 Then
-                    Ending = "An " + NMeanings(Index)
+                    Subject = "An " + NMeanings(Index)
                 Else
-                    Ending = "A " + NMeanings(Index)
+                    Subject = "A " + NMeanings(Index)
                 End If
             Else
-                Ending = "The " + NMeanings(Index)
+                Subject = "The " + NMeanings(Index)
                 Questions = "o " + Questions
             End If
 
             ' Remove(0, 2) drops "He" and keeps " is ...", giving e.g. "A brother is leading".
-            Answers = Ending + Answers.Remove(0, 2)
+            Answers = Subject + Answers.Remove(0, 2)
         End If
-        If Num2 = 1 And Individual = False And Plural = True Then
+        If Num2 = 1 And Second = False And Plural = True Then
             Randomize()
             Index = Int((Rnd() * 9)) + 1
             Questions = Nouns(Index) + "oi " + Questions
@@ -271,7 +271,7 @@ Public Class Trans7
         Randomize()
         Num2 = Int((Rnd() * 2)) + 1
         'Object in accusative
-        If Num2 = 1 And Gender = True Then
+        If Num2 = 1 And Singular = True Then
             Randomize()
             Index = Int((Rnd() * 9)) + 1
             Questions = Questions + " " + Nouns(Index) + "on"

@@ -194,9 +194,9 @@ Public Class Trans8
         Dim Option1 As Integer
         Dim Option2 As Integer
         Dim Option3 As Integer
+        Dim Second As Boolean
+        Dim Article As Integer
         Dim Singular As Boolean
-        Dim Whichnoun As Integer
-        Dim ID As Boolean
         Dim Plural As Boolean
         ' Int(Rnd() * 16) + 1 gives 1 to 16, the filled part of Verbs; adding a verb means
         ' changing the 16.
@@ -205,29 +205,29 @@ Public Class Trans8
         Option1 = 3
         Select Case Option1
             Case 1 : Questions += "w" : Answers = "I am " & Answers
-            Case 2 : Questions += "eiV" : Answers = "You are " & Answers : Singular = True : ID = True
-            Case 3 : Questions += "ei" : Answers = "He is " & Answers : ID = True
+            Case 2 : Questions += "eiV" : Answers = "You are " & Answers : Second = True : Singular = True
+            Case 3 : Questions += "ei" : Answers = "He is " & Answers : Singular = True
             Case 4 : Questions += "omen" : Answers = "We are " & Answers
-            Case 5 : Questions += "ete" : Answers = "Ye are " & Answers : Singular = True : Plural = True
+            Case 5 : Questions += "ete" : Answers = "Ye are " & Answers : Second = True : Plural = True
             Case 6 : Questions += "ousi" : Answers = "They are " & Answers : Plural = True
         End Select
         Randomize() : Option2 = Int(Rnd() * 2) + 1 : Option2 = 1
 
-        If Option2 = 1 And Singular And ID Then
+        If Option2 = 1 And Second And Singular Then
             Randomize() : Place = Int(Rnd() * 9) + 1
             Questions = Nouns(Place) & "e" & ", " & Questions
             ' Remove(0, 1) drops the capital "Y" so the vocative can lead, e.g. "brother, you are
             ' leading".
             Answers = NMeanings(Place) & ", y" & Answers.Remove(0, 1)
         End If
-        If Option2 = 1 And Singular And Plural Then
+        If Option2 = 1 And Second And Plural Then
             Randomize() : Place = Int(Rnd() * 17) + 1
             Questions = Nouns(Place) & "oi" & ", " & Questions
             ' Index 2 is "man", whose plural is "men", not "mans".
             If Place = 2 Then Answers = "Men" & ", y" & Answers.Remove(0, 1) Else Answers = NMeanings(Place) & "s, y" & Answers.Remove(0, 1)
         End If
 
-        If Option2 = 1 And Singular = False And ID Then
+        If Option2 = 1 And Second = False And Singular Then
             Randomize() : Place = Int(Rnd() * 8) + 1
             Questions = Names(Place) & " " & Questions
             Randomize()
@@ -235,11 +235,11 @@ Public Class Trans8
         ' Remove(0, 2) drops "He", so "He is leading" becomes "Abraham is leading".
         Answers = NaMeanings(Place) & Answers.Remove(0, 2)
 
-        If Option2 = 1 And Singular = False And Plural Then
+        If Option2 = 1 And Second = False And Plural Then
             Randomize() : Place = Int(Rnd() * 9) + 1
             Questions = Nouns(Place) & "oi " & Questions
-            Randomize() : Whichnoun = Int(Rnd() * 2) + 1
-            If Whichnoun = 2 Then
+            Randomize() : Article = Int(Rnd() * 2) + 1
+            If Article = 2 Then
                 If Place = 2 Then
                     ' Remove(0, 4) drops "They", so "They are leading" becomes "The men are
                     ' leading".
@@ -255,11 +255,11 @@ Public Class Trans8
         End If
 
         Randomize() : Option3 = Int(Rnd() * 2) + 1
-        ' This picks a singular ("on") or plural ("ous") object and reuses ID and Plural to mean
-        ' the object's number.
-        If Option3 = 1 Then ID = True : Plural = False Else ID = False : Plural = True
+        ' This picks a singular ("on") or plural ("ous") object and reuses Singular and Plural to
+        ' mean the object's number.
+        If Option3 = 1 Then Singular = True : Plural = False Else Singular = False : Plural = True
 
-        If ID Then
+        If Singular Then
             Randomize()
             Place = Int(Rnd() * 17) + 1
             Questions &= " " & Nouns(Place) & "on"
