@@ -65,7 +65,7 @@ Public Class Vocab10
     End Sub
 
     Private Sub CheckIt()
-        Dim Test As Integer
+        Dim RndNum As Integer
         ' Case and outer spaces in the typed text are ignored, so stored answers must have no
         ' outer spaces.
         If Trim(UCase(txtEnglish.Text)) = UCase(Answers(Num)) Then
@@ -81,25 +81,25 @@ Public Class Vocab10
             Randomize()
             ' Gives 1 to Num, e.g. 1 to 59 once Num is 59. Swapping into slot Num shows a random
             ' unanswered word.
-            Test = Int(Rnd() * Num) + 1
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(Test)
-            Words(Test) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(Test)
-            Answers(Test) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
         Else
             ' A miss leaves Num unchanged, so the word stays in the pool and can come up again.
             MsgBox(Answers(Num))
             Randomize()
-            Test = Int(Rnd() * Num) + 1
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(Test)
-            Words(Test) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(Test)
-            Answers(Test) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
         End If
 
@@ -127,7 +127,7 @@ Public Class Vocab10
     End Sub
 
     Private Sub StartUp()
-        Dim Test As Integer
+        Dim RndNum As Integer
         ' Every click handler lands here, and the flag lets setup and the first pick run only
         ' once.
         If Answer = False Then
@@ -136,13 +136,13 @@ Public Class Vocab10
             txtEnglish.Text = ""
             txtEnglish.Enabled = True
             Randomize()
-            Test = Int(Rnd() * Num) + 1
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(Test)
-            Words(Test) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(Test)
-            Answers(Test) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
             txtEnglish.Focus()
         End If

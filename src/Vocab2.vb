@@ -56,7 +56,7 @@ Public Class Vocab2
     End Sub
 
     Private Sub CheckIt()
-        Dim Test As Integer
+        Dim RndNum As Integer
         ' Case and outer spaces are ignored, but the article must be typed too, e.g. "the son".
         If Trim(UCase(txtEnglish.Text)) = UCase(Answers(Num)) Then
             Num = Num - 1
@@ -69,26 +69,26 @@ Public Class Vocab2
                 Me.Close()
             End If
             Randomize()
-            ' Test lies in 1 to Num, so only unanswered slots can be swapped into view.
-            Test = Int(Rnd() * Num) + 1
+            ' RndNum lies in 1 to Num, so only unanswered slots can be swapped into view.
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(Test)
-            Words(Test) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(Test)
-            Answers(Test) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
         Else
             ' A miss leaves Num the same, so the word can return later.
             MsgBox(Answers(Num))
             Randomize()
-            Test = Int(Rnd() * Num) + 1
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(Test)
-            Words(Test) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(Test)
-            Answers(Test) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
         End If
 
@@ -117,7 +117,7 @@ Public Class Vocab2
     End Sub
 
     Private Sub StartUp()
-        Dim Test As Integer
+        Dim RndNum As Integer
         ' All click handlers call here, and the flag makes setup and the first pick run once.
         If Answer = False Then
             Answer = True
@@ -125,13 +125,13 @@ Public Class Vocab2
             txtEnglish.Text = ""
             txtEnglish.Enabled = True
             Randomize()
-            Test = Int(Rnd() * Num) + 1
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(Test)
-            Words(Test) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(Test)
-            Answers(Test) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
             txtEnglish.Focus()
         End If

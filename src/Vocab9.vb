@@ -59,7 +59,7 @@ Public Class Vocab9
     End Sub
 
     Private Sub CheckIt()
-        Dim L As Integer
+        Dim RndNum As Integer
         ' Trimmed, case-insensitive match. A wrong answer keeps Num, so that word stays in the
         ' pool.
         If Trim(UCase(txtEnglish.Text)) = UCase(Answers(Num)) Then
@@ -73,26 +73,26 @@ Public Class Vocab9
                 Me.Close()
             End If
             Randomize()
-            ' L falls in 1 to Num, so swapping it into slot Num picks a random word still in the
-            ' pool.
-            L = Int(Rnd() * Num) + 1
+            ' RndNum falls in 1 to Num, so swapping it into slot Num picks a random word still in
+            ' the pool.
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(L)
-            Words(L) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(L)
-            Answers(L) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
         Else
             MsgBox(Answers(Num))
             Randomize()
-            L = Int(Rnd() * Num) + 1
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(L)
-            Words(L) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(L)
-            Answers(L) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
         End If
 
@@ -126,7 +126,7 @@ Public Class Vocab9
     End Sub
 
     Private Sub StartUp()
-        Dim L As Integer
+        Dim RndNum As Integer
         If Answer = False Then
             Answer = True
             ' Stops the prompt toggling, so Tick can't overwrite what the student types.
@@ -134,13 +134,13 @@ Public Class Vocab9
             txtEnglish.Text = ""
             txtEnglish.Enabled = True
             Randomize()
-            L = Int(Rnd() * Num) + 1
+            RndNum = Int(Rnd() * Num) + 1
             Words(0) = Words(Num)
-            Words(Num) = Words(L)
-            Words(L) = Words(0)
+            Words(Num) = Words(RndNum)
+            Words(RndNum) = Words(0)
             Answers(0) = Answers(Num)
-            Answers(Num) = Answers(L)
-            Answers(L) = Answers(0)
+            Answers(Num) = Answers(RndNum)
+            Answers(RndNum) = Answers(0)
             lblGreek.Text = Words(Num)
             txtEnglish.Focus()
         End If
