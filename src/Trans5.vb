@@ -183,9 +183,9 @@ Public Class Trans5
         Randomize()
         ' Rnd is below 1, so this gives 1 to 8, matching the eight filled verb slots. Slot 0 and
         ' slots 9 and 10 are empty.
-        Dim VerbNum As Integer = Int(Rnd() * 8) + 1   '8 verbs
-        Questions = Verbs(VerbNum)   'verb
-        Answers = VMeanings(VerbNum)
+        Dim PickNum As Integer = Int(Rnd() * 8) + 1   '8 verbs
+        Questions = Verbs(PickNum)   'verb
+        Answers = VMeanings(PickNum)
 
         Dim num1 As Integer
         Dim num2 As Integer
@@ -196,12 +196,12 @@ Public Class Trans5
         Dim Part1 As String
 
         Randomize()
-        ' VerbNum is reused here to pick one of the six endings. Later it picks nouns the same
+        ' PickNum is reused here to pick one of the six endings. Later it picks nouns the same
         ' way.
-        VerbNum = Int(Rnd() * 6) + 1    'ending for verbs
+        PickNum = Int(Rnd() * 6) + 1    'ending for verbs
         Nu = False
 
-        Select Case VerbNum
+        Select Case PickNum
             Case 1
                 Questions = Questions & "w"
                 Answers = "I am " & Answers
@@ -237,41 +237,41 @@ Public Class Trans5
         If num1 = 1 And Second = True And Singular = True Then
             ' noun (sing.)
             Randomize()
-            VerbNum = Int(Rnd() * 17) + 1      'number of nouns
-            Questions = Nouns(VerbNum) & "e, " & Questions
+            PickNum = Int(Rnd() * 17) + 1      'number of nouns
+            Questions = Nouns(PickNum) & "e, " & Questions
             ' Remove(0, 1) drops the "Y" of "You are ..." so the noun can lead. For example, "You
             ' are seeing" becomes "god, you are seeing".
-            Answers = NMeanings(VerbNum) & ", y" & Answers.Remove(0, 1)
+            Answers = NMeanings(PickNum) & ", y" & Answers.Remove(0, 1)
         End If
         If num1 = 1 And Second = True And Plural = True Then
             ' noun (plural)
             Randomize()
-            VerbNum = Int(Rnd() * 17) + 1   '17 nouns
-            Questions = Nouns(VerbNum) & "oi, " & Questions
+            PickNum = Int(Rnd() * 17) + 1   '17 nouns
+            Questions = Nouns(PickNum) & "oi, " & Questions
             ' Index 10 is pluralised as "men" rather than by adding "s". The same rule holds in
             ' every plural branch below.
-            If VerbNum = 10 Then 'men
+            If PickNum = 10 Then 'men
                 Answers = "Men, y" & Answers.Remove(0, 1)
             Else ' not men
-                Answers = NMeanings(VerbNum) & "s, y" & Answers.Remove(0, 1)
+                Answers = NMeanings(PickNum) & "s, y" & Answers.Remove(0, 1)
             End If
 
         End If
         If num1 = 1 And Second = False And Singular = True Then
             ' noun (sing.)
             Randomize()
-            VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-            Questions = Nouns(VerbNum) & "oV " & Questions
+            PickNum = Int(Rnd() * 17) + 1   'number of nouns
+            Questions = Nouns(PickNum) & "oV " & Questions
             Randomize()
             num2 = Int(Rnd() * 2) + 1 ' The or a / an
             If num2 = 1 Then
-                If VerbNum = 3 Or VerbNum = 11 Then ' an
-                    Part1 = "An " & NMeanings(VerbNum)
+                If PickNum = 3 Or PickNum = 11 Then ' an
+                    Part1 = "An " & NMeanings(PickNum)
                 Else
-                    Part1 = "A " & NMeanings(VerbNum)
+                    Part1 = "A " & NMeanings(PickNum)
                 End If
             Else
-                Part1 = "The " & NMeanings(VerbNum)
+                Part1 = "The " & NMeanings(PickNum)
                 Questions = "o " & Questions
             End If
             ' Remove(0, 2) drops "He", leaving " is seeing". With "The god" in front, this gives
@@ -281,24 +281,24 @@ Public Class Trans5
         If num1 = 1 And Second = False And Plural = True Then
             ' noun (plural)
             Randomize()
-            VerbNum = Int(Rnd() * 17) + 1     '17 nouns
-            Questions = Nouns(VerbNum) & "oi " & Questions
+            PickNum = Int(Rnd() * 17) + 1     '17 nouns
+            Questions = Nouns(PickNum) & "oi " & Questions
 
             Randomize()
             num2 = Int(Rnd() * 2) + 1 ' The or a / an
             If num2 = 2 Then
-                If VerbNum = 10 Then 'men
+                If PickNum = 10 Then 'men
                     ' Remove(0, 4) drops "They", leaving " are ...".
                     Answers = "The men" & Answers.Remove(0, 4)
                 Else
-                    Answers = "The " & NMeanings(VerbNum) & "s" & Answers.Remove(0, 4)
+                    Answers = "The " & NMeanings(PickNum) & "s" & Answers.Remove(0, 4)
                 End If
                 Questions = "oi " & Questions
             Else
-                If VerbNum = 10 Then 'men
+                If PickNum = 10 Then 'men
                     Answers = "Men" & Answers.Remove(0, 4)
                 Else
-                    Answers = NMeanings(VerbNum) & "s" & Answers.Remove(0, 4)
+                    Answers = NMeanings(PickNum) & "s" & Answers.Remove(0, 4)
                 End If
 
             End If
@@ -312,41 +312,41 @@ Public Class Trans5
         If num1 = 1 Then
             ' noun
             Randomize()
-            VerbNum = Int(Rnd() * 17) + 1   'number of nouns
+            PickNum = Int(Rnd() * 17) + 1   'number of nouns
             If Nu = True Then
                 ' These indices are the noun stems that begin with a vowel letter. When the verb
                 ' ends in "ousi", an "n" is joined to it before them.
-                If VerbNum = 3 Or VerbNum = 6 Or VerbNum = 9 Or VerbNum = 10 Or VerbNum = 11 Or VerbNum = 16 Or VerbNum = 17 Then
-                    Questions = Questions & "n " & Nouns(VerbNum) & "on"
+                If PickNum = 3 Or PickNum = 6 Or PickNum = 9 Or PickNum = 10 Or PickNum = 11 Or PickNum = 16 Or PickNum = 17 Then
+                    Questions = Questions & "n " & Nouns(PickNum) & "on"
                 Else
-                    Questions = Questions & " " & Nouns(VerbNum) & "on"
+                    Questions = Questions & " " & Nouns(PickNum) & "on"
                 End If
             Else
-                Questions = Questions & " " & Nouns(VerbNum) & "on"
+                Questions = Questions & " " & Nouns(PickNum) & "on"
             End If
 
             ' Indices 3 and 11 take "an". Every other noun takes "a", including index 16.
-            If VerbNum = 3 Or VerbNum = 11 Then
-                Answers = Answers & " an " & NMeanings(VerbNum)
+            If PickNum = 3 Or PickNum = 11 Then
+                Answers = Answers & " an " & NMeanings(PickNum)
             Else
-                Answers = Answers & " a " & NMeanings(VerbNum)
+                Answers = Answers & " a " & NMeanings(PickNum)
             End If
         Else 'Plural version
             Randomize()
-            VerbNum = Int(Rnd() * 17) + 1
+            PickNum = Int(Rnd() * 17) + 1
             If Nu = True Then
-                If VerbNum = 3 Or VerbNum = 6 Or VerbNum = 9 Or VerbNum = 10 Or VerbNum = 11 Or VerbNum = 16 Or VerbNum = 17 Then
-                    Questions = Questions & "n " & Nouns(VerbNum) & "ouV"
+                If PickNum = 3 Or PickNum = 6 Or PickNum = 9 Or PickNum = 10 Or PickNum = 11 Or PickNum = 16 Or PickNum = 17 Then
+                    Questions = Questions & "n " & Nouns(PickNum) & "ouV"
                 Else
-                    Questions = Questions & " " & Nouns(VerbNum) & "ouV"
+                    Questions = Questions & " " & Nouns(PickNum) & "ouV"
                 End If
             Else
-                Questions = Questions & " " & Nouns(VerbNum) & "ouV"
+                Questions = Questions & " " & Nouns(PickNum) & "ouV"
             End If
-            If VerbNum = 10 Then
+            If PickNum = 10 Then
                 Answers = Answers & " men"
             Else
-                Answers = Answers & " " & NMeanings(VerbNum) & "s"
+                Answers = Answers & " " & NMeanings(PickNum) & "s"
             End If
 
         End If
@@ -364,33 +364,33 @@ Public Class Trans5
                 num2 = Int(Rnd() * 4) + 1
                 Select Case num2
                     Case 1  'Sing
-                        VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-                        Questions = Questions & " " & Nouns(VerbNum) & "w"
-                        If VerbNum = 3 Or VerbNum = 11 Then
-                            Answers = Answers & " to an " & NMeanings(VerbNum)
+                        PickNum = Int(Rnd() * 17) + 1   'number of nouns
+                        Questions = Questions & " " & Nouns(PickNum) & "w"
+                        If PickNum = 3 Or PickNum = 11 Then
+                            Answers = Answers & " to an " & NMeanings(PickNum)
                         Else
-                            Answers = Answers & " to a " & NMeanings(VerbNum)
+                            Answers = Answers & " to a " & NMeanings(PickNum)
                         End If
 
                     Case 2  'Plural
-                        VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-                        Questions = Questions & " " & Nouns(VerbNum) & "oiV"
-                        If VerbNum = 10 Then
+                        PickNum = Int(Rnd() * 17) + 1   'number of nouns
+                        Questions = Questions & " " & Nouns(PickNum) & "oiV"
+                        If PickNum = 10 Then
                             Answers = Answers & " to men"
                         Else
-                            Answers = Answers & " to " & NMeanings(VerbNum) & "s"
+                            Answers = Answers & " to " & NMeanings(PickNum) & "s"
                         End If
                     Case 3
-                        VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-                        Questions = Questions & " tw " & Nouns(VerbNum) & "w"
-                        Answers = Answers & " to the " & NMeanings(VerbNum)
+                        PickNum = Int(Rnd() * 17) + 1   'number of nouns
+                        Questions = Questions & " tw " & Nouns(PickNum) & "w"
+                        Answers = Answers & " to the " & NMeanings(PickNum)
                     Case 4
-                        VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-                        Questions = Questions & " toiV " & Nouns(VerbNum) & "oiV"
-                        If VerbNum = 10 Then
+                        PickNum = Int(Rnd() * 17) + 1   'number of nouns
+                        Questions = Questions & " toiV " & Nouns(PickNum) & "oiV"
+                        If PickNum = 10 Then
                             Answers = Answers & " to the men"
                         Else
-                            Answers = Answers & " to the " & NMeanings(VerbNum) & "s"
+                            Answers = Answers & " to the " & NMeanings(PickNum) & "s"
                         End If
 
                 End Select
@@ -398,33 +398,33 @@ Public Class Trans5
                 num2 = Int(Rnd() * 4) + 1
                 Select Case num2
                     Case 1  'Sing
-                        VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-                        Questions = Questions & " " & Nouns(VerbNum) & "ou"
-                        If VerbNum = 3 Or VerbNum = 11 Then
-                            Answers = Answers & " of an " & NMeanings(VerbNum)
+                        PickNum = Int(Rnd() * 17) + 1   'number of nouns
+                        Questions = Questions & " " & Nouns(PickNum) & "ou"
+                        If PickNum = 3 Or PickNum = 11 Then
+                            Answers = Answers & " of an " & NMeanings(PickNum)
                         Else
-                            Answers = Answers & " of a " & NMeanings(VerbNum)
+                            Answers = Answers & " of a " & NMeanings(PickNum)
                         End If
 
                     Case 2  'Plural
-                        VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-                        Questions = Questions & " " & Nouns(VerbNum) & "wn"
-                        If VerbNum = 10 Then
+                        PickNum = Int(Rnd() * 17) + 1   'number of nouns
+                        Questions = Questions & " " & Nouns(PickNum) & "wn"
+                        If PickNum = 10 Then
                             Answers = Answers & " of men"
                         Else
-                            Answers = Answers & " of " & NMeanings(VerbNum) & "s"
+                            Answers = Answers & " of " & NMeanings(PickNum) & "s"
                         End If
                     Case 3
-                        VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-                        Questions = Questions & " tou " & Nouns(VerbNum) & "ou"
-                        Answers = Answers & " of the " & NMeanings(VerbNum)
+                        PickNum = Int(Rnd() * 17) + 1   'number of nouns
+                        Questions = Questions & " tou " & Nouns(PickNum) & "ou"
+                        Answers = Answers & " of the " & NMeanings(PickNum)
                     Case 4
-                        VerbNum = Int(Rnd() * 17) + 1   'number of nouns
-                        Questions = Questions & " twn " & Nouns(VerbNum) & "wn"
-                        If VerbNum = 10 Then
+                        PickNum = Int(Rnd() * 17) + 1   'number of nouns
+                        Questions = Questions & " twn " & Nouns(PickNum) & "wn"
+                        If PickNum = 10 Then
                             Answers = Answers & " of the men"
                         Else
-                            Answers = Answers & " of the " & NMeanings(VerbNum) & "s"
+                            Answers = Answers & " of the " & NMeanings(PickNum) & "s"
                         End If
                 End Select
         End Select
